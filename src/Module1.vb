@@ -298,7 +298,7 @@ writeErrHdlr:
         Try
             Dim useragent As String = ""
             CUUHP_VB.UseUnsafeHeaderParsing(useragent)
-            If My.Computer.Network.Ping("203.0.113.10") Then
+            If My.Computer.Network.Ping(New Uri(My.Settings.LicenceService).Host) Then
                 isInternetConnected = True
             Else
                 isInternetConnected = False
@@ -359,7 +359,7 @@ writeErrHdlr:
                         cCode = mCoCode
                     End If
                 End If
-                Dim result As String = webClient.DownloadString("http://203.0.113.10/getCred.aspx?CdKey=" & cCode)
+                Dim result As String = webClient.DownloadString(My.Settings.LicenceService & "/getCred.aspx?CdKey=" & cCode)
                 If (result <> "NO" And result <> "Cd Key is required") And InStr(result, mCoCode) > 0 Then
                     Dim tmpArr() As String = Split(result, "$")
                     If tmpArr(14) = "Y" Then
@@ -394,7 +394,7 @@ writeErrHdlr:
             Dim curVersion As String = My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision
 
             Dim webClient As New System.Net.WebClient
-            Dim result As String = webClient.DownloadString("http://www.vendor.example/focus/ERP/GetdigiVersion.asp")
+            Dim result As String = webClient.DownloadString(My.Settings.UpdateService & "/GetdigiVersion.asp")
             If result <> "" And curVersion <> result Then
                 If MsgBox("New Update is available! you want to update now?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, DrName) = MsgBoxResult.Yes Then
                     frmExeUpdate.ShowDialog()

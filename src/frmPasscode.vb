@@ -14,7 +14,7 @@ Public Class frmPasscode
         Try
             If txtCdKey.Text <> "" And txtPassCode.Text <> "" Then
                 Dim client As New WebClient
-                Dim strRet As String = client.DownloadString("http://203.0.113.10/checkPass.aspx?CdKey=" & txtCdKey.Text & "&Pass_Code=" & txtPassCode.Text)
+                Dim strRet As String = client.DownloadString(My.Settings.LicenceService & "/checkPass.aspx?CdKey=" & txtCdKey.Text & "&Pass_Code=" & txtPassCode.Text)
                 If strRet = "YES" Then
                     Dim tmprs As New ADODB.Recordset
                     tmprs = VirtualDB()
@@ -22,7 +22,7 @@ Public Class frmPasscode
                     tmprs.Close()
                     getCoInfoFromServer(txtCdKey.Text)
                     Dim DID As String = GetDriveSerialNumber()
-                    Dim ret As String = client.DownloadString("http://203.0.113.10/WriteUser.aspx?CdKey=" & txtCdKey.Text & "&v=" & DID)
+                    Dim ret As String = client.DownloadString(My.Settings.LicenceService & "/WriteUser.aspx?CdKey=" & txtCdKey.Text & "&v=" & DID)
                     WriteLog(ret, "")
                     MsgBox("Registration completed successfully! Welcome to Contoso Trade", MsgBoxStyle.Exclamation, "The Team")
                     Me.Dispose()

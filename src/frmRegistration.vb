@@ -122,7 +122,7 @@ Public Class frmRegistration
             If isInternetConnected() Then
                 Dim client As New Net.WebClient
                 Dim reply As String
-                reply = client.DownloadString("http://203.0.113.10/getCred.aspx?CdKey=" & txtCdKey.Text)
+                reply = client.DownloadString(My.Settings.LicenceService & "/getCred.aspx?CdKey=" & txtCdKey.Text)
                 If (reply <> "NO") And reply <> "Cd Key is required" And InStr(reply, txtCdKey.Text) > 0 Then
                     Dim ary() As String = Split(reply, "$")
                     If ary.Count > 1 Then
@@ -133,9 +133,9 @@ Public Class frmRegistration
                         Dim Pwd As String
                         Dim InstallDate As String
                         Pwd = PassGenerate()
-                        InstallDate = Format(Year(Now()), "0000") & "-" & Format(Month(Now), "00") & "-" & Format(Day(Now()), "00")
+                        InstallDate = Format(Year(Now()), "0000") & "-" & Format(Month(Now), "00") & "-" & Format(Microsoft.VisualBasic.Day(Now()), "00")
                         Dim main As String
-                        main = client.DownloadString("http://203.0.113.10/WriteCred.aspx?CdKey=" & txtCdKey.Text & "&co_Name=" & Uri.EscapeDataString(txtCoName.Text) & "&co_Ctc=" & Uri.EscapeDataString(txtName.Text) & "&ctc_Address1=" & Uri.EscapeDataString(txtAdd1.Text) & "&ctc_Address2=" & Uri.EscapeDataString(txtAdd2.Text) & "&ctc_Address3=" & Uri.EscapeDataString(txtAdd3.Text) & "&ctc_City=" & Uri.EscapeDataString(txtCity.Text) & "&ctc_State=" & Uri.EscapeDataString(txtState.Text) & "&ctc_PinCode=" & Uri.EscapeDataString(txtPin.Text) & "&co_Email=" & Uri.EscapeDataString(txtEmail.Text) & "&co_Phone=" & Uri.EscapeDataString(txtPhone.Text) & "&Import=Y" & "&installation_Date=" & InstallDate & "&Pass_Code=" & Pwd & "&dbType=" & cmbDB.Text & "&Mobile=" & Uri.EscapeDataString(txtMobile.Text))
+                        main = client.DownloadString(My.Settings.LicenceService & "/WriteCred.aspx?CdKey=" & txtCdKey.Text & "&co_Name=" & Uri.EscapeDataString(txtCoName.Text) & "&co_Ctc=" & Uri.EscapeDataString(txtName.Text) & "&ctc_Address1=" & Uri.EscapeDataString(txtAdd1.Text) & "&ctc_Address2=" & Uri.EscapeDataString(txtAdd2.Text) & "&ctc_Address3=" & Uri.EscapeDataString(txtAdd3.Text) & "&ctc_City=" & Uri.EscapeDataString(txtCity.Text) & "&ctc_State=" & Uri.EscapeDataString(txtState.Text) & "&ctc_PinCode=" & Uri.EscapeDataString(txtPin.Text) & "&co_Email=" & Uri.EscapeDataString(txtEmail.Text) & "&co_Phone=" & Uri.EscapeDataString(txtPhone.Text) & "&Import=Y" & "&installation_Date=" & InstallDate & "&Pass_Code=" & Pwd & "&dbType=" & cmbDB.Text & "&Mobile=" & Uri.EscapeDataString(txtMobile.Text))
                         If main = "YES" Then
                             Dim rs As New ADODB.Recordset
                             rs = VirtualDB()
@@ -152,7 +152,7 @@ Public Class frmRegistration
                             rs.Close()
                             Dim rply As String
                             Dim client2 As New Net.WebClient
-                            rply = client2.DownloadString("http://203.0.113.10/sendwelcomemail.aspx?cdkey=" & txtCdKey.Text)
+                            rply = client2.DownloadString(My.Settings.LicenceService & "/sendwelcomemail.aspx?cdkey=" & txtCdKey.Text)
                             MsgBox("Registration completed successfully! Welcome to ZenneTro", MsgBoxStyle.Exclamation, "The Team")
                             Me.Dispose()
                         Else

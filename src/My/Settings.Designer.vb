@@ -17,6 +17,22 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://203.0.113.10")> _
+        Public ReadOnly Property LicenceService() As String
+            Get
+                Return CType(Me("LicenceService"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://www.vendor.example/focus/ERP")> _
+        Public ReadOnly Property UpdateService() As String
+            Get
+                Return CType(Me("UpdateService"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 

@@ -1,0 +1,27 @@
+Public Class frmExeUpdate
+    Private WithEvents client As New Net.WebClient
+
+    Private Sub frmExeUpdate_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        client.DownloadFileAsync(New Uri(My.Settings.UpdateService & "/FocusDigiSign.exe"), Application.StartupPath & "\FocusDigiSign_New.exe")
+    End Sub
+
+    Private Sub client_DownloadProgressChanged(ByVal sender As Object, ByVal e As Net.DownloadProgressChangedEventArgs) Handles client.DownloadProgressChanged
+        pbDownload.Value = e.ProgressPercentage
+        lblStatus.Text = "Downloading the new version... " & e.ProgressPercentage & "%"
+    End Sub
+
+    Private Sub client_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles client.DownloadFileCompleted
+        If e.Error Is Nothing Then
+            If System.IO.File.Exists(Application.StartupPath & "\FocusDigiSign_Old.exe") Then
+                System.IO.File.Delete(Application.StartupPath & "\FocusDigiSign_Old.exe")
+            End If
+            System.IO.File.Move(Application.StartupPath & "\FocusDigiSign.exe", Application.StartupPath & "\FocusDigiSign_Old.exe")
+            System.IO.File.Move(Application.StartupPath & "\FocusDigiSign_New.exe", Application.StartupPath & "\FocusDigiSign.exe")
+            MsgBox("Update completed! The new version will run from the next start.", MsgBoxStyle.Information, DrName)
+        Else
+            System.IO.File.Delete(Application.StartupPath & "\FocusDigiSign_New.exe")
+            MsgBox("Unable to download the update!" & vbCrLf & e.Error.Message, MsgBoxStyle.Critical, DrName)
+        End If
+        Me.Close()
+    End Sub
+End Class
