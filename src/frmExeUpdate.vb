@@ -1,8 +1,9 @@
 Public Class frmExeUpdate
     Private WithEvents client As New Net.WebClient
+    Private ReadOnly exeFolder As String = System.IO.Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().Location)
 
     Private Sub frmExeUpdate_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        client.DownloadFileAsync(New Uri(My.Settings.UpdateService & "/FocusDigiSign.exe"), Application.StartupPath & "\FocusDigiSign_New.exe")
+        client.DownloadFileAsync(New Uri(My.Settings.UpdateService & "/FocusDigiSign.exe"), exeFolder & "\FocusDigiSign_New.exe")
     End Sub
 
     Private Sub client_DownloadProgressChanged(ByVal sender As Object, ByVal e As Net.DownloadProgressChangedEventArgs) Handles client.DownloadProgressChanged
@@ -12,14 +13,14 @@ Public Class frmExeUpdate
 
     Private Sub client_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles client.DownloadFileCompleted
         If e.Error Is Nothing Then
-            If System.IO.File.Exists(Application.StartupPath & "\FocusDigiSign_Old.exe") Then
-                System.IO.File.Delete(Application.StartupPath & "\FocusDigiSign_Old.exe")
+            If System.IO.File.Exists(exeFolder & "\FocusDigiSign_Old.exe") Then
+                System.IO.File.Delete(exeFolder & "\FocusDigiSign_Old.exe")
             End If
-            System.IO.File.Move(Application.StartupPath & "\FocusDigiSign.exe", Application.StartupPath & "\FocusDigiSign_Old.exe")
-            System.IO.File.Move(Application.StartupPath & "\FocusDigiSign_New.exe", Application.StartupPath & "\FocusDigiSign.exe")
+            System.IO.File.Move(exeFolder & "\FocusDigiSign.exe", exeFolder & "\FocusDigiSign_Old.exe")
+            System.IO.File.Move(exeFolder & "\FocusDigiSign_New.exe", exeFolder & "\FocusDigiSign.exe")
             MsgBox("Update completed! The new version will run from the next start.", MsgBoxStyle.Information, DrName)
         Else
-            System.IO.File.Delete(Application.StartupPath & "\FocusDigiSign_New.exe")
+            System.IO.File.Delete(exeFolder & "\FocusDigiSign_New.exe")
             MsgBox("Unable to download the update!" & vbCrLf & e.Error.Message, MsgBoxStyle.Critical, DrName)
         End If
         Me.Close()

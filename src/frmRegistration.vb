@@ -237,7 +237,7 @@ Public Class frmRegistration
     End Sub
 
     Private Sub cmbDB_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbDB.SelectedIndexChanged
-        If cmbDB.Text = "LMY" Then
+        If cmbDB.Text.StartsWith("LMY") Then
             Label10.Visible = True
             Label11.Visible = True
             txtRootUser.Visible = True

@@ -1,0 +1,53 @@
+<Collection("vendor")>
+Public Class ActivationTests
+    Implements IDisposable
+    Private ReadOnly window As New frmPasscode
+    Private ReadOnly folder As String = NewWorkingFolder()
+
+    Public Sub New(vendor As Vendor)
+        window.Show()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        window.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub SubmitIsRefusedByTheLicenceServiceAndWritesNoLicence()
+        window.txtCdKey.Text = "ABCD-EFGH-IJKL-MNOP"
+        window.txtPassCode.Text = "secret"
+        window.chkTerms.Checked = True
+        Assert.Equal({"Invalid Cd-Key or Passcode. Contact Contoso Trade"}, Boxes(AddressOf window.btnSave.PerformClick))
+        Assert.False(File.Exists(Path.Combine(folder, "acc.xml")))
+    End Sub
+
+    <Fact>
+    Public Sub SubmitWithAFieldEmptyAsksForBoth()
+        window.txtCdKey.Text = "ABCD-EFGH-IJKL-MNOP"
+        window.chkTerms.Checked = True
+        Assert.Equal({"CD Key and Passcode required for Registering the software!"}, Boxes(AddressOf window.btnSave.PerformClick))
+    End Sub
+
+    <Fact>
+    Public Sub TermsBoxEnablesSubmit()
+        Assert.False(window.btnSave.Enabled)
+        window.chkTerms.Checked = True
+        Assert.True(window.btnSave.Enabled)
+        window.chkTerms.Checked = False
+        Assert.False(window.btnSave.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub DbTypeEnablesItsFields()
+        window.cmbDbType.Text = "MSA"
+        Assert.True(window.txtDBPath.Enabled And window.btnBrowse.Enabled)
+        Assert.False(window.txtRootUser.Enabled Or window.txtRootPwd.Enabled)
+        window.txtDBPath.Text = "ERPMain.mdb"
+        window.cmbDbType.Text = "LMY"
+        Assert.True(window.txtRootUser.Enabled And window.txtRootPwd.Enabled)
+        Assert.False(window.txtDBPath.Enabled Or window.btnBrowse.Enabled)
+        window.cmbDbType.Text = "MSS"
+        Assert.False(window.txtDBPath.Enabled Or window.btnBrowse.Enabled Or window.txtRootUser.Enabled Or window.txtRootPwd.Enabled)
+        Assert.Equal("", window.txtDBPath.Text)
+    End Sub
+End Class
