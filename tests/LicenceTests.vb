@@ -1,0 +1,51 @@
+<Collection("vendor")>
+Public Class LicenceTests
+    <Fact>
+    Public Sub DriveSerialNumberIsTheSameHexForTheProgramsFolder()
+        Dim serial As String = GetDriveSerialNumber()
+        Assert.Matches("^[0-9A-F]+$", serial)
+        Assert.NotEqual(Hex(-1L), serial)
+        Assert.Equal(serial, GetDriveSerialNumber())
+    End Sub
+
+    <Fact>
+    Public Sub RefusingLicenceServiceLeavesTheProgramUnlicensed()
+        Dim folder As String = NewWorkingFolder()
+        getCoInfoFromServer("ABCD-EFGH-IJKL-MNOP")
+        Assert.False(File.Exists(Path.Combine(folder, "acc.xml")))
+        Assert.Equal({"", "", ""}, {VolumeNo, mCoCode, isSigner})
+    End Sub
+
+    <Fact>
+    Public Sub ProgramEmbedsTheSigningApplication()
+        Dim stand_in As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/digiSign/bin/digiSign.exe")
+        Assert.Equal(File.ReadAllBytes(stand_in), Focus_DigiSign.My.Resources.digiSign)
+    End Sub
+
+    <Fact>
+    Public Sub StartWithoutLicenceEndsWithExitCode7()
+        Dim folder As String = NewWorkingFolder()
+        For Each built As String In Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory).Where(Function(f) f.EndsWith(".dll") Or f.Contains("FocusDigiSign.exe"))
+            File.Copy(built, Path.Combine(folder, Path.GetFileName(built)))
+        Next
+        Dim config As String = Path.Combine(folder, "FocusDigiSign.exe.config")
+        File.WriteAllText(config, File.ReadAllText(config).Replace("http://203.0.113.10", Vendor.Url).Replace("http://www.vendor.example/focus/ERP", Vendor.Url & "/focus/ERP"))
+        Using program As Process = Process.Start(New ProcessStartInfo(Path.Combine(folder, "FocusDigiSign.exe")) With {.UseShellExecute = False, .WorkingDirectory = folder})
+            ' Esc on the activation window, Yes to quitting it, then OK to the licence check's message.
+            XDo("search --sync --name ""New Installation Detected"" windowfocus --sync key Escape")
+            For i As Integer = 1 To 30
+                If program.WaitForExit(1000) Then Exit For
+                XDo("search --name ^DigiSign$ windowfocus --sync key Return")
+            Next
+            If Not program.HasExited Then program.Kill()
+            Assert.Equal(7, program.ExitCode)
+        End Using
+        Assert.False(File.Exists(Path.Combine(folder, "acc.xml")))
+    End Sub
+
+    Private Sub XDo(args As String)
+        Using xdotool As Process = Process.Start(New ProcessStartInfo("xdotool", args) With {.UseShellExecute = False})
+            If Not xdotool.WaitForExit(30000) Then xdotool.Kill()
+        End Using
+    End Sub
+End Class
