@@ -16,16 +16,14 @@ Public Class ActivationTests
     Public Sub SubmitIsRefusedByTheLicenceServiceAndWritesNoLicence()
         window.txtCdKey.Text = "ABCD-EFGH-IJKL-MNOP"
         window.txtPassCode.Text = "secret"
-        window.chkTerms.Checked = True
-        Assert.Equal({"Invalid Cd-Key or Passcode. Contact Contoso Trade"}, Boxes(AddressOf window.btnSave.PerformClick))
+        Assert.Equal({"Invalid Cd-Key or Passcode. Contact Contoso Trade"}, Boxes(Sub() Handle(window, "btnSave_Click", EventArgs.Empty)))
         Assert.False(File.Exists(Path.Combine(folder, "acc.xml")))
     End Sub
 
     <Fact>
     Public Sub SubmitWithAFieldEmptyAsksForBoth()
         window.txtCdKey.Text = "ABCD-EFGH-IJKL-MNOP"
-        window.chkTerms.Checked = True
-        Assert.Equal({"CD Key and Passcode required for Registering the software!"}, Boxes(AddressOf window.btnSave.PerformClick))
+        Assert.Equal({"CD Key and Passcode required for Registering the software!"}, Boxes(Sub() Handle(window, "btnSave_Click", EventArgs.Empty)))
     End Sub
 
     <Fact>
