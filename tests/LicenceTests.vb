@@ -31,21 +31,22 @@ Public Class LicenceTests
         Dim config As String = Path.Combine(folder, "FocusDigiSign.exe.config")
         File.WriteAllText(config, File.ReadAllText(config).Replace("http://203.0.113.10", Vendor.Url).Replace("http://www.vendor.example/focus/ERP", Vendor.Url & "/focus/ERP"))
         Using program As Process = Process.Start(New ProcessStartInfo(Path.Combine(folder, "FocusDigiSign.exe")) With {.UseShellExecute = False, .WorkingDirectory = folder})
-            ' Esc on the activation window, Yes to quitting it, then OK to the licence check's message.
-            XDo("search --sync --name ""New Installation Detected"" windowfocus --sync key Escape")
-            For i As Integer = 1 To 30
+            ' Enter on each message box (Yes to quitting, then OK to the licence check's message), else Esc on the activation window.
+            For i As Integer = 1 To 60
                 If program.WaitForExit(1000) Then Exit For
-                XDo("search --name ^DigiSign$ windowfocus --sync key Return")
+                If XDo("search --name ^DigiSign$ key --window %1 Return") <> 0 Then XDo("search --name ""New Installation Detected"" key --window %1 Escape")
             Next
             If Not program.HasExited Then program.Kill()
+            program.WaitForExit()
             Assert.Equal(7, program.ExitCode)
         End Using
         Assert.False(File.Exists(Path.Combine(folder, "acc.xml")))
     End Sub
 
-    Private Sub XDo(args As String)
+    Private Function XDo(args As String) As Integer
         Using xdotool As Process = Process.Start(New ProcessStartInfo("xdotool", args) With {.UseShellExecute = False})
-            If Not xdotool.WaitForExit(30000) Then xdotool.Kill()
+            xdotool.WaitForExit()
+            Return xdotool.ExitCode
         End Using
-    End Sub
+    End Function
 End Class

@@ -1,11 +1,12 @@
 <Collection("vendor")>
 Public Class UpdateTests
+    Implements IDisposable
     Private ReadOnly folder As String = Path.GetDirectoryName(GetType(frmExeUpdate).Assembly.Location)
     Private ReadOnly versionFile As String = Path.Combine(Vendor.Published, "version.txt")
     Private ReadOnly exe As String = folder & "/FocusDigiSign.exe"
     Private ReadOnly oldExe As String = folder & "/FocusDigiSign_Old.exe"
 
-    Public Sub New(vendor As Vendor)
+    Public Sub Dispose() Implements IDisposable.Dispose
         File.Delete(versionFile)
         File.Delete(Path.Combine(Vendor.Published, "FocusDigiSign.exe"))
     End Sub
