@@ -1,16 +1,6 @@
 <Collection("vendor")>
 Public Class ActivationTests
-    Implements IDisposable
-    Private ReadOnly window As New frmPasscode
-    Private ReadOnly folder As String = NewWorkingFolder()
-
-    Public Sub New(vendor As Vendor)
-        window.Show()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        window.Dispose()
-    End Sub
+    Inherits WindowTests(Of frmPasscode)
 
     <Fact>
     Public Sub SubmitIsRefusedByTheLicenceServiceAndWritesNoLicence()

@@ -39,6 +39,21 @@ Public Class VendorCollection
     Implements ICollectionFixture(Of Vendor)
 End Class
 
+' A window of the program, shown for a test and disposed after it, with a fresh working folder.
+Public MustInherit Class WindowTests(Of T As {Form, New})
+    Implements IDisposable
+    Protected ReadOnly window As New T
+    Protected ReadOnly folder As String = NewWorkingFolder()
+
+    Public Sub New()
+        window.Show()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        window.Dispose()
+    End Sub
+End Class
+
 Public Module UI
     ' Runs action, closing each message box that it shows (MsgBox then answers Cancel), and returns their texts.
     Function Boxes(action As Action) As List(Of String)

@@ -2,17 +2,7 @@ Imports System.ComponentModel
 
 <Collection("vendor")>
 Public Class RegistrationTests
-    Implements IDisposable
-    Private ReadOnly window As New frmRegistration
-    Private ReadOnly folder As String = NewWorkingFolder()
-
-    Public Sub New(vendor As Vendor)
-        window.Show()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        window.Dispose()
-    End Sub
+    Inherits WindowTests(Of frmRegistration)
 
     ' Runs a box's Validating handler: the texts of the messages it shows, and whether it keeps the cursor there.
     Private Function Validate(handler As String) As Tuple(Of List(Of String), Boolean)
