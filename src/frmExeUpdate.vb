@@ -13,9 +13,7 @@ Public Class frmExeUpdate
 
     Private Sub client_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles client.DownloadFileCompleted
         If e.Error Is Nothing Then
-            If System.IO.File.Exists(exeFolder & "\FocusDigiSign_Old.exe") Then
-                System.IO.File.Delete(exeFolder & "\FocusDigiSign_Old.exe")
-            End If
+            System.IO.File.Delete(exeFolder & "\FocusDigiSign_Old.exe")
             System.IO.File.Move(exeFolder & "\FocusDigiSign.exe", exeFolder & "\FocusDigiSign_Old.exe")
             System.IO.File.Move(exeFolder & "\FocusDigiSign_New.exe", exeFolder & "\FocusDigiSign.exe")
             MsgBox("Update completed! The new version will run from the next start.", MsgBoxStyle.Information, DrName)
