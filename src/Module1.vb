@@ -394,7 +394,11 @@ writeErrHdlr:
             Dim curVersion As String = My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision
 
             Dim webClient As New System.Net.WebClient
-            Dim result As String = webClient.DownloadString(My.Settings.UpdateService & "/GetdigiVersion.asp")
+            Dim result As String = ""
+            Try
+                result = webClient.DownloadString(My.Settings.UpdateService & "/GetdigiVersion.asp")
+            Catch ex As System.Net.WebException
+            End Try
             If result <> "" And curVersion <> result Then
                 If MsgBox("New Update is available! you want to update now?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, DrName) = MsgBoxResult.Yes Then
                     frmExeUpdate.ShowDialog()

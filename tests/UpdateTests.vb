@@ -25,6 +25,16 @@ Public Class UpdateTests
     End Sub
 
     <Fact>
+    Public Sub UpdateServiceDownIsPassedOverWithNoPrompt()
+        Focus_DigiSign.My.MySettings.Default("UpdateService") = "http://127.0.0.1:1/focus/ERP"
+        Try
+            Assert.Empty(Boxes(AddressOf checkUpdate))
+        Finally
+            Focus_DigiSign.My.MySettings.Default("UpdateService") = Vendor.Url & "/focus/ERP"
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub UpdateDialogPutsThePublishedProgramInPlace()
         Dim current As Byte() = File.ReadAllBytes(exe)
         Dim published As Byte() = Text.Encoding.ASCII.GetBytes("the published build")
