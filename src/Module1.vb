@@ -22,15 +22,15 @@ Sub main()
     End If
     Dim scrptProc As New Process
     If System.IO.File.Exists(Application.StartupPath & "\digiSign.exe") Then
-        My.Computer.FileSystem.RenameFile(Environment.CurrentDirectory & "\digiSign.exe", "digiSign_Old.exe")
-        System.IO.File.Delete(Environment.CurrentDirectory & "\digiSign_Old.exe")
+        My.Computer.FileSystem.RenameFile(Application.StartupPath & "\digiSign.exe", "digiSign_Old.exe")
+        System.IO.File.Delete(Application.StartupPath & "\digiSign_Old.exe")
     End If
     Dim exePath As String = Application.StartupPath & "\digiSign.exe"
     Using fs As New System.IO.FileStream(exePath, System.IO.FileMode.Create)
         fs.Write(My.Resources.digiSign, 0, My.Resources.digiSign.Length)
     End Using
     Dim scrptProcess1 As New ProcessStartInfo
-    scrptProcess1.FileName = Environment.CurrentDirectory & "\digiSign.exe"
+    scrptProcess1.FileName = Application.StartupPath & "\digiSign.exe"
     scrptProcess1.Arguments = "d3x753rv"
     scrptProcess1.WorkingDirectory = Environment.CurrentDirectory
     scrptProc = Process.Start(scrptProcess1)
