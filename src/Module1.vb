@@ -30,7 +30,7 @@ Sub main()
         fs.Write(My.Resources.digiSign, 0, My.Resources.digiSign.Length)
     End Using
     Dim scrptProcess1 As New ProcessStartInfo
-    scrptProcess1.FileName = Application.StartupPath & "\digiSign.exe"
+    scrptProcess1.FileName = exePath
     scrptProcess1.Arguments = "d3x753rv"
     scrptProcess1.WorkingDirectory = Environment.CurrentDirectory
     scrptProc = Process.Start(scrptProcess1)
