@@ -26,11 +26,12 @@ Public Class UpdateTests
 
     <Fact>
     Public Sub UpdateServiceDownIsPassedOverWithNoPrompt()
+        Dim service As Object = Focus_DigiSign.My.MySettings.Default("UpdateService")
         Focus_DigiSign.My.MySettings.Default("UpdateService") = "http://127.0.0.1:1/focus/ERP"
         Try
             Assert.Empty(Boxes(AddressOf checkUpdate))
         Finally
-            Focus_DigiSign.My.MySettings.Default("UpdateService") = Vendor.Url & "/focus/ERP"
+            Focus_DigiSign.My.MySettings.Default("UpdateService") = service
         End Try
     End Sub
 
