@@ -10,7 +10,6 @@ Sub main()
         frmPasscode.ShowDialog()
     End If
     Dim curVol As String = GetDriveSerialNumber()
-    Dim tmpRS As New ADODB.Recordset
     getCoInfoFromServer()
     If curVol <> VolumeNo Then
         MsgBox("Unexpected error has occured!" & GetSupportWODB(), vbCritical, DrName)
