@@ -19,7 +19,7 @@ Sub main()
         MsgBox("Administrator has blocked your company!" & GetSupportWODB(), vbCritical, DrName)
         Environment.Exit(7)
     End If
-    Dim scrptProc As New Process
+    Dim scrptProc As Process
     If System.IO.File.Exists(Application.StartupPath & "\digiSign.exe") Then
         My.Computer.FileSystem.RenameFile(Application.StartupPath & "\digiSign.exe", "digiSign_Old.exe")
         System.IO.File.Delete(Application.StartupPath & "\digiSign_Old.exe")
